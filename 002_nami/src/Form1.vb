@@ -1021,7 +1021,7 @@ Public Class Form1
                 If CheckBox3.CheckState = CheckState.Checked Then
                     'TextBox4で指定した線幅を付加する
                     intJ = Val(TextBox4.Text)
-                    strWbuff.Insert(0, "lw" & intJ & vbCrLf)
+                    wbuff.Insert(0, "lw" & intJ & vbCrLf)
 
                 End If
 
