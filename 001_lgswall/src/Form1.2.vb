@@ -4,10 +4,10 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     'ユーザークラス
-    Private CL As jwc_tenp_read
-    Private JwwColor As GetJwwRegistColor
+    Private CL As New jwc_tenp_read
+    Private JwwColor As New GetJwwRegistColor
 
-    Private ColorType() As Color
+    Private ColorType(9) As Color
     Private BackColorType As Color
     Private blnColorCahngeMode As Boolean
 
@@ -17,6 +17,20 @@ Partial Public Class Form1
     Private strFoldName As String
     Private strProFoldName As String
     Private strOutPutFoldName As String                 '出力するフォルダをセットする
+    Private strSubFoldName As String                    'スタッドの部品データのフォルダ
+
+    Private bytErr_no As Byte                           'エラー番号
+    Private strErr_mes() As String = {"", "", "", "", "", "", "", "半角数字を入力してください。", "入力コード内の全角は認めません。", "未入力の項目があります。"}
+    Private intGlayScale As Integer                     '書込みレイヤグループの縮尺
+    Private strWbuff As New System.Text.StringBuilder   'temp.txtに書き込む内容
+    Private dblHanareL As Double                        '基点とLGSの離れ（左）
+    Private dblHanareR As Double                        '基点とLGSの離れ（右）
+
+    '最後に書き込んだ属性（グループとレイヤは、最初の指定が必ず書かれるよう-1から）
+    Private udtGlayNo As Integer = -1
+    Private udtLayNo As Integer = -1
+    Private udtColorNo As Integer
+    Private udtLineNo As Integer
 
     Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
@@ -57,7 +71,7 @@ Partial Public Class Form1
     Friend WithEvents CheckBox5 As System.Windows.Forms.CheckBox
     Friend WithEvents ComboBox25 As System.Windows.Forms.ComboBox
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim intBackGrayCode As Integer
         Dim strRGB() As String
@@ -75,6 +89,7 @@ Partial Public Class Form1
             strFoldName = ""
             strOutPutFoldName = "" '出力するフォルダをセットする
         End If
+        strFileName = "jwc_temp.txt"
 
         ' The handover file path is strFoldName followed by strFileName, so an empty folder leaves
         ' it relative to the current working directory. On failure the dialog closes and Exit Sub

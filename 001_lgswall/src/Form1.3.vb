@@ -413,6 +413,10 @@ Partial Public Class Form1
         Dim StrLineType As String = ""
         Dim strTextData As String = ""
 
+        ' The lc and lt written below are not MakeLine's, so its next call writes its own again.
+        udtColorNo = 0
+        udtLineNo = 0
+
         ' A line type above 2 is written once at the start, before any element.
         If intLineType > 2 Then
             strWbuff.Append("lt" & CStr(intLineType) & vbCrLf)

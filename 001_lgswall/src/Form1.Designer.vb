@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form1
     Inherits System.Windows.Forms.Form
 
@@ -1348,4 +1349,21 @@ Partial Class Form1
     Me.PerformLayout()
 
   End Sub
+  Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+  Friend WithEvents Label1 As System.Windows.Forms.Label
+  Friend WithEvents Label2 As System.Windows.Forms.Label
+  Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+  Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+  Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+  Friend WithEvents TableLayoutPanel4 As System.Windows.Forms.TableLayoutPanel
+  Friend WithEvents Label35 As System.Windows.Forms.Label
+  Friend WithEvents Label36 As System.Windows.Forms.Label
+  Friend WithEvents Label38 As System.Windows.Forms.Label
+  Friend WithEvents Label40 As System.Windows.Forms.Label
+  Friend WithEvents Label41 As System.Windows.Forms.Label
+  Friend WithEvents Label75 As System.Windows.Forms.Label
+  Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
+  Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
+  Friend WithEvents Button1 As System.Windows.Forms.Button
+  Friend WithEvents Button2 As System.Windows.Forms.Button
 End Class

@@ -85,6 +85,10 @@ Partial Public Class Form1
             End Select
         End If
 
+        '基点とLGSの離れ
+        dblHanareL = Val(TextBox5.Text)
+        dblHanareR = Val(TextBox6.Text)
+
         '入力チェック
         If InputCheck() = False Then
             ' Code 10 means the user already saw a dialog or declined one, so no further message
@@ -470,7 +474,7 @@ Partial Public Class Form1
 #End Region
 
 
-    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         Application.Exit()
     End Sub
 End Class
