@@ -3,11 +3,6 @@ Public Class NamiTests
 
     Private Const Caption As String = "nami  ver1.4.2.1"
 
-    ''' <summary>The lines of nami_.dat, without the blanks that PrintLine puts around a number.</summary>
-    Private Shared Function Dat(jw As Jw) As String()
-        Return jw.Read("nami_.dat").Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) l.Trim()).ToArray()
-    End Function
-
     <Fact>
     Public Sub Nami_DrawsTheWaveWithItsOptionsAndSavesTheDialog()
         Using jw As New Jw("0 0 1000 0")
@@ -19,7 +14,7 @@ Public Class NamiTests
             Assert.StartsWith("lw2" & vbCrLf, temp)
             Assert.Contains("z1" & vbCrLf & "ci 20 -20 20 ", temp)
             Assert.Contains("lc10 " & &HC0C0C0 & vbCrLf & "sl 0 0 ", temp)
-            Assert.Equal({Caption, "100", "20", "30", "2", "1", "1", "0", "0", "1"}, Dat(jw))
+            Assert.Equal({Caption, "100", "20", "30", "2", "1", "1", "0", "0", "1"}, jw.Values("nami_.dat"))
         End Using
     End Sub
 
@@ -43,11 +38,11 @@ Public Class NamiTests
             jw.Click("畳")
             jw.Click("均等変形")
             jw.Click("色選択")
-            jw.Click("Color", 15, 55)
+            jw.Click("Color", Nothing, 15, 55)
             jw.Click("OK")
             jw.Click("実　行")
             Assert.True(jw.Ended())
-            Assert.Equal({Caption, "54", "10", "15", "0", "0", "1", "1", "1", "0"}, Dat(jw))
+            Assert.Equal({Caption, "54", "10", "15", "0", "0", "1", "1", "1", "0"}, jw.Values("nami_.dat"))
             ' (1000 - 2 x 10) / 15 rounds to 65 waves, so the pitch is stretched to 980 / 65.
             Assert.Contains("ci " & CStr(10 + 2 * 980 / 65) & " -10 10 ", jw.Read("temp.txt"))
             Assert.Contains("lc10 255" & vbCrLf, jw.Read("temp.txt"))
@@ -66,7 +61,7 @@ Public Class NamiTests
             jw.Start("nami.exe", "/nami")
             jw.Click("実　行")
             Assert.True(jw.Ended())
-            Assert.Equal({Caption, "100", "20", "30"}, Dat(jw).Take(4))
+            Assert.Equal({Caption, "100", "20", "30"}, jw.Values("nami_.dat").Take(4))
 
             File.Delete(Path.Combine(jw.Dir, "temp.txt"))
             jw.Write("nami_.dat", Caption, "100", "30", "30", "0", "0", "0", "0", "0", "0")
