@@ -160,4 +160,66 @@ Public Class LgswallTests
             Assert.Null(jw.Read("lgs_wall.dat"))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Lgswall_SwapExchangesTheBoardsOfTheTwoSides()
+        Using jw As New Jw("0 0 3000 0")
+            jw.Write("lgs_wall.dat", Wall(44, False))
+            jw.Start("lgswall.exe")
+            jw.Click("中外入替")
+            jw.Click("実　行")
+            Assert.True(jw.Ended())
+            Assert.Contains("ch 1500 317 1 0 LGS90 PB9.5+12.5" & vbCrLf & "1500 -57.5 1500 -307.5", jw.Read("temp.txt"))
+            Assert.Contains("ch 1500 -307.5 1 0 耐水PB12.5", jw.Read("temp.txt"))
+            Assert.Equal(Wall(44, False, 4, 1, 5, 0, 6, -1, 7, 12, 8, -1, 9, -1, 10, 9, 11, 12, 12, -1, 13, 2, 14, 2, 15, 0), jw.Values("lgs_wall.dat"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Lgswall_GroupLayerButtonGivesEveryRowTheLGSRowsGroup()
+        Using jw As New Jw("0 0 3000 0")
+            jw.Write("lgs_wall.dat", Wall(18, 5))
+            jw.Start("lgswall.exe")
+            jw.Click("グループレイヤを、LGSのグループレイヤと同じにする。")
+            jw.Click("実　行")
+            Assert.True(jw.Ended())
+            Assert.StartsWith("lg5" & vbCrLf, jw.Read("temp.txt"))
+            Assert.Equal(Wall(18, 5, 24, 5, 25, 5, 47, 5, 52, 5, 56, 5), jw.Values("lgs_wall.dat"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Lgswall_StartPointOnThePictureSelectsItInTheCombo()
+        Using jw As New Jw("0 0 3000 0")
+            jw.Write("lgs_wall.dat", Wall(44, False))
+            jw.Start("lgswall.exe")
+            jw.ClickAt(Caption, Width, 228, 160, 14, 13)
+            jw.Click("実　行")
+            Assert.True(jw.Ended())
+            Assert.Contains("0 91 3000 91" & vbCrLf & "0 -1 3000 -1", jw.Read("temp.txt"))
+            Assert.Equal(Wall(44, False, 2, 3), jw.Values("lgs_wall.dat"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Lgswall_APitchNotAboveZeroKeepsTheFocusInItsBox()
+        Using jw As New Jw("0 0 3000 0")
+            jw.Write("lgs_wall.dat", Wall(44, False))
+            jw.Start("lgswall.exe")
+            jw.Click("ピッチの指定")
+            jw.ClickAt(Caption, Width, 677 + 247, 246 + 24, 84, 19)
+            jw.Type("0")
+            jw.ClickAt(Caption, Width, 73, 524, 36, 19)
+            jw.Answer()
+            jw.Click("実　行")
+            jw.Answer()
+            jw.ClickAt(Caption, Width, 677 + 247, 246 + 24, 84, 19)
+            jw.Keys("End", "BackSpace")
+            jw.Type("450")
+            jw.Click("実　行")
+            Assert.True(jw.Ended())
+            Assert.Contains("477.5 -45 522.5 -45", jw.Read("temp.txt"))
+            Assert.Equal(Wall(44, False, 58, False, 59, True, 60, 450), jw.Values("lgs_wall.dat"))
+        End Using
+    End Sub
 End Class

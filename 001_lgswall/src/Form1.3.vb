@@ -338,6 +338,71 @@ Partial Public Class Form1
         End Select
     End Sub
 
+    ''' <summary>
+    ''' 中外入替: swaps the boards of the two sides, pair by pair from the studs outward, so that the
+    ''' labels trade their texts. Each material is set before its thickness and the layer behind it,
+    ''' since ComboBox_SelectedIndexChanged clears the combos behind a material of 0.
+    ''' </summary>
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Dim Ue() As ComboBox = {ComboBox12, ComboBox9, ComboBox13, ComboBox10, ComboBox14, ComboBox11}
+        Dim Shita() As ComboBox = {ComboBox3, ComboBox6, ComboBox4, ComboBox7, ComboBox5, ComboBox8}
+        Dim intUe(5) As Integer
+        Dim intShita(5) As Integer
+
+        For i As Integer = 0 To 5
+            intUe(i) = Ue(i).SelectedIndex
+            intShita(i) = Shita(i).SelectedIndex
+        Next
+        For i As Integer = 0 To 5
+            Ue(i).SelectedIndex = intShita(i)
+            Shita(i).SelectedIndex = intUe(i)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Gives the ランナー, グラスウール, 下地材, 仕上材 and 仕上表記 rows the LGS row's group layer.
+    ''' </summary>
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        ComboBox22.SelectedIndex = ComboBox26.SelectedIndex
+        ComboBox17.SelectedIndex = ComboBox26.SelectedIndex
+        ComboBox37.SelectedIndex = ComboBox26.SelectedIndex
+        ComboBox32.SelectedIndex = ComboBox26.SelectedIndex
+        ComboBox33.SelectedIndex = ComboBox26.SelectedIndex
+    End Sub
+
+    ''' <summary>
+    ''' The start points A to E on the picture: checking one selects it in ComboBox1, the reverse of
+    ''' ComboBox1_SelectedIndexChanged.
+    ''' </summary>
+    Private Sub RadioButton9_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton9.CheckedChanged,
+                                            RadioButton10.CheckedChanged, RadioButton11.CheckedChanged, RadioButton12.CheckedChanged, RadioButton13.CheckedChanged
+        If CType(sender, System.Windows.Forms.RadioButton).Checked = False Then Exit Sub
+        Select Case CType(sender, System.Windows.Forms.RadioButton).Name
+            Case "RadioButton9"
+                ComboBox1.SelectedIndex = 0
+            Case "RadioButton10"
+                ComboBox1.SelectedIndex = 1
+            Case "RadioButton11"
+                ComboBox1.SelectedIndex = 2
+            Case "RadioButton12"
+                ComboBox1.SelectedIndex = 3
+            Case "RadioButton13"
+                ComboBox1.SelectedIndex = 4
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' While ピッチの指定 is chosen, the stud pitch must be a number above 0; otherwise the focus stays.
+    ''' </summary>
+    Private Sub TextBox7_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TextBox7.Validating
+        If RadioButton15.Checked Then
+            If Not IsNumeric(TextBox7.Text) OrElse Val(TextBox7.Text) <= 0 Then
+                MsgBox("スタッドのピッチは、0より大きい数値を入力してください。", MsgBoxStyle.Exclamation, Me.Text)
+                e.Cancel = True
+            End If
+        End If
+    End Sub
+
     Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) _
                                   Handles TextBox1.KeyPress, TextBox2.KeyPress, TextBox5.KeyPress, TextBox6.KeyPress, TextBox7.KeyPress
         '*****************************************
