@@ -375,9 +375,9 @@ Partial Public Class Form1
 
         Select Case ComboBox1.SelectedIndex
             Case 0  'Lｇｓの場合
-                ' This only needs one ASCII digit somewhere in the text, so mixed text like "a1"
-                ' still passes. Full-width input is caught by the next check.
-                If Regex.IsMatch(TextBox1.Text, "[0-9]") = False Then
+                ' The whole text must be ASCII digits and the "." that TextBox1_KeyPress lets
+                ' through, so mixed text like "a1" or "１2" stops here.
+                If Regex.IsMatch(TextBox1.Text, "^[0-9.]+$") = False Then
                     bytErr_no = 7  '半角数字を入力してください
                     TextBox1.Focus()
                     Return False
@@ -393,7 +393,7 @@ Partial Public Class Form1
                     Return False
                 End If
             Case 4  'Rｇｓの場合
-                If Regex.IsMatch(TextBox2.Text, "[0-9]") = False Then
+                If Regex.IsMatch(TextBox2.Text, "^[0-9.]+$") = False Then
                     bytErr_no = 7  '半角数字を入力してください
                     TextBox2.Focus()
                     Return False
