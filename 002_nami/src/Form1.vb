@@ -261,6 +261,7 @@ Public Class Form1
 
 
         Dim strWStrs As String
+        Dim strSizes() As String
         Dim shtFlNo As Short
 
         Try
@@ -305,9 +306,13 @@ Public Class Form1
 
             strWStrs = LineInput(shtFlNo) ' 畳
             ' Setting CheckBox2 fires its handler when the state differs from the current one.
-            ' That handler overwrites TextBox1 to TextBox3 with its presets, replacing the three
-            ' values read above.
+            ' That handler puts its presets into TextBox1 to TextBox3, so the three values read
+            ' above are put back after it.
+            strSizes = {TextBox1.Text, TextBox2.Text, TextBox3.Text}
             CheckBox2.CheckState = Val(strWStrs)
+            TextBox1.Text = strSizes(0)
+            TextBox2.Text = strSizes(1)
+            TextBox3.Text = strSizes(2)
 
             strWStrs = LineInput(shtFlNo) ' ハッチ属性
             CheckBox5.CheckState = Val(strWStrs)
@@ -695,11 +700,13 @@ Public Class Form1
         Else
             dblKyori = Math.Sqrt((dblHoukouX - dblKitenX) ^ 2 + (dblHoukouY - dblKitenY) ^ 2)
 
-            ' dbl_kintou is a field that is only ever set to 1, so once set it stays 1 for later
-            ' calls on this form.
+            ' dbl_kintou follows CheckBox1 at every call, so unchecking it after a refused run
+            ' takes effect.
             If CheckBox1.Checked Then
                 '均等変形が指定されている場合には、分割数＆幅を計算する
                 dbl_kintou = 1
+            Else
+                dbl_kintou = 0
             End If
 
             If strMode = "Wall" Then
@@ -724,6 +731,13 @@ Public Class Form1
                     dblHaba = (dblKyori - (2 * dblHankei)) / intkaisu
                 Else
                     dblHaba = (dblKyori - (2 * dblHankei)) / intkaisu
+                End If
+                ' A line too short for one pitch leaves no count to divide by.
+                If intkaisu < 1 Then
+                    strmessage = "不正な指示です。巾、高さ、半径を調整してください。"
+                    MessageBox.Show(strmessage, Me.Text, _
+                                         MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    Return False
                 End If
 
             Else
@@ -778,10 +792,12 @@ Public Class Form1
                 End If
                 If dbl_Line_kaku = 999 Then
                     dbl_Line_kaku = (System.Math.Atan((dblHoukouY - dblKitenY) / (dblHoukouX - dblKitenX))) * 180 / dblPai
-                    ' The -180 shift applies only when both differences are negative. For example,
-                    ' (-1, -1) gives 45 - 180 = -135.
+                    ' Atan gives -90 to 90, so a direction to the left is shifted by 180. For
+                    ' example, (-1, -1) gives 45 - 180 = -135 and (-1, 1) gives -45 + 180 = 135.
                     If System.Math.Sign((dblHoukouY - dblKitenY)) = -1 And System.Math.Sign((dblHoukouX - dblKitenX)) = -1 Then
                         dbl_Line_kaku = -180 + dbl_Line_kaku
+                    ElseIf System.Math.Sign((dblHoukouX - dblKitenX)) = -1 Then
+                        dbl_Line_kaku = 180 + dbl_Line_kaku
                     End If
 
                 End If
@@ -789,10 +805,11 @@ Public Class Form1
                 '20100122自己修正始まる***
                 If CheckBox1.CheckState = CheckState.Unchecked Then
                     ' Without CheckBox1, the wave ends at count × pitch + 2R from the start, so
-                    ' the outline's far end is moved there. Example: count 6, pitch 30, R 20 puts
-                    ' it 220 beyond dblKitenX. Only X changes. The test reads the box itself, so
-                    ' in Wall mode, where it stays unchecked, this also runs.
-                    dblHoukouX = dblKitenX + intkaisu * dblHaba + 2 * dblHankei
+                    ' the outline's far end is moved there along the line. Example: count 6,
+                    ' pitch 30, R 20 puts it 220 beyond the start. The test reads the box itself,
+                    ' so in Wall mode, where it stays unchecked, this also runs.
+                    dblHoukouX = dblKitenX + (intkaisu * dblHaba + 2 * dblHankei) * System.Math.Cos(dbl_Line_kaku * dblPai / 180)
+                    dblHoukouY = dblKitenY + (intkaisu * dblHaba + 2 * dblHankei) * System.Math.Sin(dbl_Line_kaku * dblPai / 180)
 
                 End If
                 '-----------------------------------------------------------
@@ -1106,7 +1123,7 @@ Public Class Form1
                         If intI = 1 Then
                             dblp2(1, 2) = dblp2(1, 2) + dbl_P12
                             If dblp2(1, 2) >= 360 Then
-                                dblp2(1, 2) = 360 - dblp2(1, 2)
+                                dblp2(1, 2) = dblp2(1, 2) - 360
                             End If
 
                         Else
@@ -1119,7 +1136,7 @@ Public Class Form1
                         If bln_Hantei1 <> 0 And intI = Int(intkaisu / 2 + 0.9) Then   '偶数：false(0) 奇数：true(1)を返す '1
                             dblp2(2, 2) = dblp2(2, 2) + dbl_P22
                             If dblp2(2, 2) >= 360 Then
-                                dblp2(2, 2) = 360 - dblp2(2, 2)
+                                dblp2(2, 2) = dblp2(2, 2) - 360
                             End If
                         End If
 
