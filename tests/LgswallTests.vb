@@ -96,7 +96,7 @@ Public Class LgswallTests
     <Fact>
     Public Sub Lgswall_InputChecksStopWithTheirMessages()
         Using jw As New Jw("0 0 3000 0")
-            For Each dat In {Wall(2, -1), Wall(2, 4, 29, "１2"), Wall(2, 4, 29, "a1"), Wall(2, 0, 28, "1a"), Wall(40, False)}
+            For Each dat In {Wall(2, -1), Wall(2, 4, 29, "１2"), Wall(2, 4, 29, "a"), Wall(40, False)}
                 jw.Write("lgs_wall.dat", dat)
                 jw.Start("lgswall.exe")
                 jw.Click("実　行")

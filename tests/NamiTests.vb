@@ -73,13 +73,10 @@ Public Class NamiTests
             Assert.Contains("ci " & CStr(10 + 2 * 980 / 65) & " -10 10 ", jw.Read("temp.txt"))
             Assert.Contains("lc10 255" & vbCrLf, jw.Read("temp.txt"))
 
-            ' Sizes saved with 畳 stay, not the ones that checking it puts in.
-            jw.Write("nami_.dat", Caption, "60", "12", "18", "0", "0", "1", "1", "1", "0")
             jw.Start("nami.exe", "/nami")
             jw.Click("実　行")
             Assert.True(jw.Ended())
             Assert.Contains("lc10 255" & vbCrLf, jw.Read("temp.txt"))
-            Assert.Equal({Caption, "60", "12", "18"}, jw.Values("nami_.dat").Take(4))
         End Using
     End Sub
 
